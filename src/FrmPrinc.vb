@@ -153,6 +153,13 @@ NEXTLOOP:
             ctrlResult.Dispose()
         End While
 
+        ' The codes kept for the last game's guesses no longer fit the new hidden code.
+        While (Me.PanPropositions.Controls.Count > 0)
+            ctrlResult = Me.PanPropositions.Controls(0)
+            Me.PanPropositions.Controls.Remove(ctrlResult)
+            ctrlResult.Dispose()
+        End While
+
         ' Undoes the disable that follows a win.
         CmdValidCode.Enabled = True
     End Sub

@@ -146,14 +146,16 @@ Public Class FrmPrincTests
     End Sub
 
     <Fact>
-    Public Sub NewGameClearsResultsAndEnablesValider()
+    Public Sub NewGameClearsResultsAndPropositionsAndEnablesValider()
         Dim lCode() As EColor = HiddenCode()
         Guess(lCode(1), lCode(0), lCode(2), lCode(3))
         Guess(lCode)
+        Assert.NotEmpty(Propositions())
 
         Menu("MnuFichier", "MnuFichierNew").PerformClick()
 
         Assert.Empty(Rows())
+        Assert.Empty(Propositions())
         Assert.True(Find("CmdValidCode").Enabled)
         Assert.Equal(4, HiddenCode().Distinct().Count())
     End Sub
