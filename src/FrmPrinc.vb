@@ -171,8 +171,8 @@ NEXTLOOP:
     Private Function CtrlColor(ByVal pColorSrc() As EColor, ByVal pColorCode() As EColor) As Integer()
         Dim lCopySrc(3) As EColor
         Dim lCopyCode(3) As EColor
-        Dim lColorMatch As Integer = 0
-        Dim lPlaceMatch As Integer = 0
+        Dim lWellPlaced As Integer = 0
+        Dim lMisplaced As Integer = 0
 
         For loopIdCol As Integer = 0 To 3
             lCopyCode(loopIdCol) = pColorCode(loopIdCol)
@@ -185,7 +185,7 @@ NEXTLOOP:
             If (lCopySrc(loopIdCol) = lCopyCode(loopIdCol)) Then
                 lCopySrc(loopIdCol) = EColor.Aucune
                 lCopyCode(loopIdCol) = EColor.Aucune
-                lColorMatch = lColorMatch + 1
+                lWellPlaced = lWellPlaced + 1
             End If
         Next loopIdCol
 
@@ -196,18 +196,14 @@ NEXTLOOP:
                     If (lCopySrc(loopIdSrc) = lCopyCode(loopIdCode)) Then
                         lCopySrc(loopIdSrc) = EColor.Aucune
                         lCopyCode(loopIdCode) = EColor.Aucune
-                        lPlaceMatch = lPlaceMatch + 1
+                        lMisplaced = lMisplaced + 1
                         Exit For
                     End If
                 Next loopIdCode
             End If
         Next loopIdSrc
 
-        Dim ltRes(1) As Integer
-        ltRes(0) = lColorMatch
-        ltRes(1) = lPlaceMatch
-
-        Return ltRes
+        Return New Integer() {lWellPlaced, lMisplaced}
     End Function
 
     ''' <summary>
