@@ -57,10 +57,10 @@ Friend Class FrmPrinc
             CmdValidCode.Enabled = False
         End If
 
-        If Me.MnuOptPropositions.Checked() Then
-            Dim lAllBuild(3) As EColor
-            Dim lPan As CtlGrpPions
-            Dim lBPMatchs() As Integer
+        If Me.MnuOptPropositions.Checked Then
+            Dim lCandidate(3) As EColor
+            Dim lPions As CtlGrpPions
+            Dim lScore() As Integer
 
             Dim lIdCol1 As Integer
             Dim lIdCol2 As Integer
@@ -69,47 +69,47 @@ Friend Class FrmPrinc
 
             Me.PanPropositions.SuspendLayout()
             While (Me.PanPropositions.Controls.Count > 0)
-                lPan = Me.PanPropositions.Controls(0)
-                Me.PanPropositions.Controls.Remove(lPan)
-                lPan.Dispose()
+                lPions = Me.PanPropositions.Controls(0)
+                Me.PanPropositions.Controls.Remove(lPions)
+                lPions.Dispose()
             End While
             Me.PanPropositions.ResumeLayout(False)
             Me.PanPropositions.PerformLayout()
 
             ' Tries every ordered code of four distinct colours: 8*7*6*5 = 1680 candidates.
             For lIdCol1 = EColor.Color1 To EColor.Color8
-                lAllBuild(0) = lIdCol1
+                lCandidate(0) = lIdCol1
                 For lIdCol2 = EColor.Color1 To EColor.Color8
                     If (lIdCol1 = lIdCol2) Then
                         Continue For
                     End If
-                    lAllBuild(1) = lIdCol2
+                    lCandidate(1) = lIdCol2
                     For lIdCol3 = EColor.Color1 To EColor.Color8
                         If ((lIdCol1 = lIdCol3) Or (lIdCol2 = lIdCol3)) Then
                             Continue For
                         End If
-                        lAllBuild(2) = lIdCol3
+                        lCandidate(2) = lIdCol3
                         For lIdCol4 = EColor.Color1 To EColor.Color8
                             If ((lIdCol1 = lIdCol4) Or (lIdCol2 = lIdCol4) Or (lIdCol3 = lIdCol4)) Then
                                 Continue For
                             End If
-                            lAllBuild(3) = lIdCol4
+                            lCandidate(3) = lIdCol4
 
                             For Each lRes As CtlResultat In Me.PanResult.Controls
                                 ' Scores each earlier guess as if this candidate were the hidden
                                 ' code. The candidate is kept only if it gives back every stored
                                 ' score.
-                                lBPMatchs = CtrlColor(New EColor() {lRes.GetColor1, lRes.GetColor2, lRes.GetColor3, lRes.GetColor4}, lAllBuild)
-                                If ((lBPMatchs(0) <> lRes.BP) Or (lBPMatchs(1) <> lRes.MP)) Then
-                                    lAllBuild(3) = EColor.Aucune
+                                lScore = CtrlColor(New EColor() {lRes.GetColor1, lRes.GetColor2, lRes.GetColor3, lRes.GetColor4}, lCandidate)
+                                If ((lScore(0) <> lRes.BP) Or (lScore(1) <> lRes.MP)) Then
+                                    lCandidate(3) = EColor.Aucune
                                     Exit For
                                 End If
                             Next lRes
 
-                            If (lAllBuild(3) <> EColor.Aucune) Then
-                                lPan = New CtlGrpPions()
-                                lPan.SetValue(lAllBuild(0), lAllBuild(1), lAllBuild(2), lAllBuild(3))
-                                Me.PanPropositions.Controls.Add(lPan)
+                            If (lCandidate(3) <> EColor.Aucune) Then
+                                lPions = New CtlGrpPions()
+                                lPions.SetValue(lCandidate(0), lCandidate(1), lCandidate(2), lCandidate(3))
+                                Me.PanPropositions.Controls.Add(lPions)
 
                                 ' Stops at 28 shown codes. This ends the handler, which is safe
                                 ' only because this block is its last step.
