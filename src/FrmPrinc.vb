@@ -133,13 +133,13 @@ Friend Class FrmPrinc
             ' which floors to 7, giving 8.
             mSearchedCode(loopIdCol) = CType((Math.Floor((Rnd() * 8)) + 1), EColor)
 
-            For ctrlAvailableColor As Integer = 0 To loopIdCol - 1
-                If (mSearchedCode(loopIdCol) = mSearchedCode(ctrlAvailableColor)) Then
+            For loopIdPrevCol As Integer = 0 To loopIdCol - 1
+                If (mSearchedCode(loopIdCol) = mSearchedCode(loopIdPrevCol)) Then
                     ' A duplicate redraws the same slot without advancing, so the loop ends only
                     ' with four distinct colours.
                     GoTo NEXTLOOP
                 End If
-            Next ctrlAvailableColor
+            Next loopIdPrevCol
 
             loopIdCol = loopIdCol + 1
 NEXTLOOP:
@@ -218,9 +218,9 @@ NEXTLOOP:
 
         Dim lTmpHeightMaxCtrl As Integer = 0
         ' Finds the lowest bottom edge among the visible top-level controls.
-        For Each cForm As Control In Me.Controls
-            If ((lTmpHeightMaxCtrl < (cForm.Top + cForm.Height)) And (cForm.Visible)) Then
-                lTmpHeightMaxCtrl = (cForm.Top + cForm.Height)
+        For Each lCtrl As Control In Me.Controls
+            If ((lTmpHeightMaxCtrl < (lCtrl.Top + lCtrl.Height)) And (lCtrl.Visible)) Then
+                lTmpHeightMaxCtrl = (lCtrl.Top + lCtrl.Height)
             End If
         Next
 
